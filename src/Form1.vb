@@ -73,7 +73,7 @@ Public Class Form1
         Try
             Dim client = New HttpClient()
 
-            Dim response = client.GetAsync("https://trade.cointree.com/api/prices/AUD/")
+            Dim response = client.GetAsync(Configuration.ConfigurationManager.AppSettings("PriceApiUrl"))
 
             ' Blocks the UI thread until the response arrives. TLS 1.2 must already be forced in
             ' Form1_Load, before this first request.
@@ -84,7 +84,7 @@ Public Class Form1
             Dim jsonSerializer As New JavaScriptSerializer
             value = jsonSerializer.Deserialize(Of Object)(result)
         Catch
-            MsgBox("There was an error accessing the API at https://trade.cointree.com/api/prices/AUD/" & vbNewLine & "Please visit the API website to make sure it is working, and check your firewall to make sure this application can access the internet.")
+            MsgBox("There was an error accessing the API at " & Configuration.ConfigurationManager.AppSettings("PriceApiUrl") & vbNewLine & "Please visit the API website to make sure it is working, and check your firewall to make sure this application can access the internet.")
             Exit Sub
         End Try
 
