@@ -24,7 +24,8 @@ Public Class Form1Tests
         IO.Directory.Delete(folder, True)
     End Sub
 
-    Private Sub StartServer(prices As String)
+    ' Starts the stand-in price server on the prices given, then shows Form1 on iniPath.
+    Private Sub ShowForm(prices As String)
         IO.File.WriteAllText(pricesPath, prices)
         Dim exe = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "PriceServer.exe")
         server = Process.Start(New ProcessStartInfo("mono", $"""{exe}"" 18081 ""{pricesPath}""") With {.UseShellExecute = False})
@@ -32,14 +33,11 @@ Public Class Form1Tests
             Try
                 Using New Net.Sockets.TcpClient("127.0.0.1", 18081)
                 End Using
-                Return
+                Exit For
             Catch ex As Net.Sockets.SocketException
                 Threading.Thread.Sleep(100)
             End Try
         Next
-    End Sub
-
-    Private Sub ShowForm()
         form = New Form1()
         form.iniPath = iniPath
         form.Show()
@@ -68,8 +66,7 @@ Public Class Form1Tests
     <Fact>
     Public Sub RefreshShowsOwnedCoinsAndTotalsAndPicksUpChanges()
         IO.File.WriteAllText(iniPath, Owned)
-        StartServer("btc=50000" & vbLf & "eth=3000.5" & vbLf & "doge=0.2")
-        ShowForm()
+        ShowForm("btc=50000" & vbLf & "eth=3000.5" & vbLf & "doge=0.2")
         ' Only BTC has a Purchases entry: its profit is rounded to dollars in the row, not in the label.
         Assert.Equal({"BTC|50000|0.00239151|119.58|100|20", "ETH|3000.5|2|6001||"}, Rows())
         Assert.Equal("Total Invested: $100, Current Value: $6120.58, Profit: $19.58", form.Label1.Text)
@@ -85,8 +82,7 @@ Public Class Form1Tests
     <Fact>
     Public Sub OnlyShowOwnedAppliesTheSavedValueAndEachClickSavesIt()
         IO.File.WriteAllText(iniPath, "; my coins" & vbLf & Owned & "[Options]" & vbLf & "OnlyShowOwned=False" & vbLf)
-        StartServer("btc=50000" & vbLf & "doge=0.2")
-        ShowForm()
+        ShowForm("btc=50000" & vbLf & "doge=0.2")
         Assert.False(form.OnlyShowCoinTypesThatIOwnToolStripMenuItem.Checked)
         Assert.Equal({"BTC|50000|0.00239151|119.58|100|20", "DOGE|0.2||||"}, Rows())
 
@@ -102,8 +98,7 @@ Public Class Form1Tests
     <Fact>
     Public Sub MissingOptionsMeanOnlyOwnedAndReachTheFileOnlyOnClick()
         IO.File.WriteAllText(iniPath, Owned)
-        StartServer("btc=50000" & vbLf & "doge=0.2")
-        ShowForm()
+        ShowForm("btc=50000" & vbLf & "doge=0.2")
         Assert.True(form.OnlyShowCoinTypesThatIOwnToolStripMenuItem.Checked)
         Assert.Equal({"BTC|50000|0.00239151|119.58|100|20"}, Rows())
         Assert.Equal(Owned, IO.File.ReadAllText(iniPath))
@@ -114,9 +109,8 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub FirstRunAnsweredOkWritesCoinsIniAndShowsBtc()
-        StartServer("btc=50000")
         AnswerMessageBox(DialogResult.OK)
-        ShowForm()
+        ShowForm("btc=50000")
         Assert.StartsWith("Coins.ini is not found", messageText)
         Assert.Matches("\[Purchases\]\s*BTC *= *100\s*\[Coins\]\s*BTC *= *0.00239151", IO.File.ReadAllText(iniPath))
         Assert.Equal({"BTC|50000|0.00239151|119.58|100|20"}, Rows())
@@ -125,8 +119,7 @@ Public Class Form1Tests
     <Fact>
     Public Sub TimerButtonTogglesTheTimerWhoseTickRefreshes()
         IO.File.WriteAllText(iniPath, Owned)
-        StartServer("btc=50000")
-        ShowForm()
+        ShowForm("btc=50000")
         form.btnTimer.PerformClick()
         Assert.True(form.Timer1.Enabled)
         Assert.Equal(300000, form.Timer1.Interval)
@@ -149,8 +142,7 @@ Public Class Form1Tests
     <Fact>
     Public Sub RightClickOnARowOffersItsCharts()
         IO.File.WriteAllText(iniPath, Owned)
-        StartServer("btc=50000" & vbLf & "eth=3000")
-        ShowForm()
+        ShowForm("btc=50000" & vbLf & "eth=3000")
         Dim cell = form.DataGridView1.GetCellDisplayRectangle(0, 1, False)
         Dim onMouseClick = GetType(DataGridView).GetMethod("OnMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         onMouseClick.Invoke(form.DataGridView1, {New MouseEventArgs(MouseButtons.Right, 1, cell.X + 5, cell.Y + 5, 0)})
@@ -164,16 +156,14 @@ Public Class Form1Tests
     <Fact>
     Public Sub VersionMenuReadsTheAssemblyVersion()
         IO.File.WriteAllText(iniPath, Owned)
-        StartServer("btc=50000")
-        ShowForm()
+        ShowForm("btc=50000")
         Assert.Equal("Version 1.0.0.0", form.VersionToolStripMenuItem.Text)
     End Sub
 
     <Fact>
     Public Sub PriceApiDownShowsTheAddressAndEmptiesTheGrid()
         IO.File.WriteAllText(iniPath, Owned)
-        StartServer("btc=50000")
-        ShowForm()
+        ShowForm("btc=50000")
         Dim totals = form.Label1.Text
         server.Kill()
         server.WaitForExit()
