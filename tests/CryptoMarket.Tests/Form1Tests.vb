@@ -1,7 +1,7 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ' Each test shows Form1 on a coins.ini that it wrote, against the stand-in price server serving
-' prices that it chose (the port is the one in App.config).
+' prices that it chose, on the port of the PriceApiUrl setting in App.config.
 Public Class Form1Tests
     Implements IDisposable
 
@@ -28,10 +28,11 @@ Public Class Form1Tests
     Private Sub ShowForm(prices As String)
         IO.File.WriteAllText(pricesPath, prices)
         Dim exe = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "PriceServer.exe")
-        server = Process.Start(New ProcessStartInfo("mono", $"""{exe}"" 18081 ""{pricesPath}""") With {.UseShellExecute = False})
+        Dim port = New Uri(Configuration.ConfigurationManager.AppSettings("PriceApiUrl")).Port
+        server = Process.Start(New ProcessStartInfo("mono", $"""{exe}"" {port} ""{pricesPath}""") With {.UseShellExecute = False})
         For i = 1 To 100
             Try
-                Using New Net.Sockets.TcpClient("127.0.0.1", 18081)
+                Using New Net.Sockets.TcpClient("127.0.0.1", port)
                 End Using
                 Exit For
             Catch ex As Net.Sockets.SocketException
