@@ -43,7 +43,7 @@ Public Class Form1
                 iniFile.Save(iniPath)
             Else
                 Application.Exit()
-                Exit Sub
+                End
             End If
         End If
         ' A missing Options entry is added in memory only. It reaches the file when the menu item

@@ -118,6 +118,17 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
+    Public Sub FirstRunCancelledEndsTheProgramWithoutAnError()
+        ' The program runs on its own, with no coins.ini next to it; xdotool presses Escape on its prompt.
+        Dim exe = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "CryptoMarket.exe")
+        Using program = Process.Start(New ProcessStartInfo("mono", $"""{exe}""") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Process.Start("xdotool", "search --sync --onlyvisible --name ^CryptoMarket$ key Escape").WaitForExit(20000)
+            Assert.True(program.WaitForExit(20000))
+            Assert.DoesNotContain("Exception", program.StandardOutput.ReadToEnd())
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub TimerButtonTogglesTheTimerWhoseTickRefreshes()
         IO.File.WriteAllText(iniPath, Owned)
         ShowForm("btc=50000")
