@@ -71,18 +71,19 @@ Public Class Form1
 
         Dim value
         Try
-            Dim client = New HttpClient()
+            Using client = New HttpClient()
 
-            Dim response = client.GetAsync(Configuration.ConfigurationManager.AppSettings("PriceApiUrl"))
+                Dim response = client.GetAsync(Configuration.ConfigurationManager.AppSettings("PriceApiUrl"))
 
-            ' Blocks the UI thread until the response arrives. TLS 1.2 must already be forced in
-            ' Form1_Load, before this first request.
-            response.Wait() ' force a wait for the request to come through (if tls is required, have to force 1.2 at start of program)
+                ' Blocks the UI thread until the response arrives. TLS 1.2 must already be forced in
+                ' Form1_Load, before this first request.
+                response.Wait() ' force a wait for the request to come through (if tls is required, have to force 1.2 at start of program)
 
-            Dim result = response.Result.Content.ReadAsStringAsync().Result
+                Dim result = response.Result.Content.ReadAsStringAsync().Result
 
-            Dim jsonSerializer As New JavaScriptSerializer
-            value = jsonSerializer.Deserialize(Of Object)(result)
+                Dim jsonSerializer As New JavaScriptSerializer
+                value = jsonSerializer.Deserialize(Of Object)(result)
+            End Using
         Catch
             MsgBox("There was an error accessing the API at " & Configuration.ConfigurationManager.AppSettings("PriceApiUrl") & vbNewLine & "Please visit the API website to make sure it is working, and check your firewall to make sure this application can access the internet.")
             Exit Sub
