@@ -17,7 +17,7 @@ Public Class Form1
                 OnlyShowCoinTypesThatIOwnToolStripMenuItem.CheckState = CheckState.Unchecked
             End If
         End If
-        Button1_Click(btnRefresh, e)
+        btnRefresh_Click(btnRefresh, e)
 
         VersionToolStripMenuItem.Text = "Version " & Application.ProductVersion
 
@@ -60,7 +60,7 @@ Public Class Form1
         End If
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles btnRefresh.Click
+    Private Sub btnRefresh_Click(sender As Object, e As EventArgs) Handles btnRefresh.Click
         Dim totVal As Decimal = 0
         Dim totVal2 As Decimal = 0
         Dim totVal3 As Decimal = 0
@@ -168,6 +168,6 @@ Public Class Form1
     End Sub
 
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
-        Button1_Click(btnRefresh, e)
+        btnRefresh_Click(btnRefresh, e)
     End Sub
 End Class
