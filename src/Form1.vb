@@ -61,9 +61,9 @@ Public Class Form1
     End Sub
 
     Private Sub btnRefresh_Click(sender As Object, e As EventArgs) Handles btnRefresh.Click
-        Dim totVal As Decimal = 0
-        Dim totVal2 As Decimal = 0
-        Dim totVal3 As Decimal = 0
+        Dim totInvested As Decimal = 0
+        Dim totValue As Decimal = 0
+        Dim totProfit As Decimal = 0
         ' Rereads coins.ini on every refresh so edits made through the Edit button show up. The
         ' menu check state is read only in Form1_Load.
         LoadINI()
@@ -106,19 +106,19 @@ Public Class Form1
                     DataSet1.Tables("Values").Rows.Add(itm("buy").ToUpper.ToUpper, itm("spotRate").ToString, amountOwned, Math.Round(totAmt, 2), moneyInvested, Math.Round(profit))
                     ' Only coins with a Purchases entry add to invested and profit. Current value
                     ' counts every owned coin, so profit can differ from value minus invested.
-                    totVal += moneyInvested
-                    totVal3 += profit
+                    totInvested += moneyInvested
+                    totProfit += profit
                 Else
                     DataSet1.Tables("Values").Rows.Add(itm("buy").ToUpper, itm("spotRate").ToString, amountOwned, Math.Round(totAmt, 2))
                 End If
-                totVal2 += totAmt
+                totValue += totAmt
             Else
                 ' Unowned coins fill only the currency and rate columns.
                 If Not OnlyShowCoinTypesThatIOwnToolStripMenuItem.Checked Then DataSet1.Tables("Values").Rows.Add(itm("buy").ToUpper, itm("spotRate").ToString)
             End If
         Next
-        Label1.Text = "Total Invested: $" & Math.Round(totVal, 2) & ", Current Value: $" & Math.Round(totVal2, 2) & ", Profit: $" & Math.Round(totVal3, 2)
-        Me.Text = "($" & Math.Round(totVal2, 2) & ") Crypto Values AUD"
+        Label1.Text = "Total Invested: $" & Math.Round(totInvested, 2) & ", Current Value: $" & Math.Round(totValue, 2) & ", Profit: $" & Math.Round(totProfit, 2)
+        Me.Text = "($" & Math.Round(totValue, 2) & ") Crypto Values AUD"
     End Sub
 
 
