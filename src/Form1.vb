@@ -93,7 +93,7 @@ Public Class Form1
 
             ' Coins and Purchases keys are matched on the upper-cased "buy" code from each API
             ' item.
-            If Not IsNothing((iniFile.Sections("Coins").Keys(itm("buy").ToUpper))) Then
+            If Not IsNothing(iniFile.Sections("Coins").Keys(itm("buy").ToUpper)) Then
                 Dim amountOwned As Double = iniFile.Sections("Coins").Keys(itm("buy").ToUpper).Value
                 ' The rate string is converted when multiplied. For example, 0.00239151 owned at a
                 ' rate of 50000 gives 119.5755, shown as 119.58.
@@ -103,7 +103,7 @@ Public Class Form1
                     Dim profit = totAmt - moneyInvested
                     ' The row profit is rounded to whole dollars, while the label total keeps
                     ' cents.
-                    DataSet1.Tables("Values").Rows.Add(itm("buy").ToUpper.ToUpper, itm("spotRate").ToString, amountOwned, Math.Round(totAmt, 2), moneyInvested, Math.Round(profit))
+                    DataSet1.Tables("Values").Rows.Add(itm("buy").ToUpper, itm("spotRate").ToString, amountOwned, Math.Round(totAmt, 2), moneyInvested, Math.Round(profit))
                     ' Only coins with a Purchases entry add to invested and profit. Current value
                     ' counts every owned coin, so profit can differ from value minus invested.
                     totInvested += moneyInvested
