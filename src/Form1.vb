@@ -75,8 +75,6 @@ Public Class Form1
 
                 Dim response = client.GetAsync(Configuration.ConfigurationManager.AppSettings("PriceApiUrl"))
 
-                ' Blocks the UI thread until the response arrives. TLS 1.2 must already be forced in
-                ' Form1_Load, before this first request.
                 response.Wait() ' force a wait for the request to come through (if tls is required, have to force 1.2 at start of program)
 
                 Dim result = response.Result.Content.ReadAsStringAsync().Result
